@@ -526,6 +526,13 @@ If _nabCup Then Return True
     End Property
 
     ''' <summary>
+    ''' The running clock of the current quarter, in seconds, as shown by Status and ListStatus.
+    ''' </summary>
+    Public Function CurrentTime() As Integer
+        Return Quarter(_currentQuarter).Time
+    End Function
+
+    ''' <summary>
     ''' CurrentQuarter 0 is before the match. For 1–4, InProgress shows the running clock;
     ''' otherwise it shows the break after that quarter, with "FULL TIME" after the fourth.
     ''' Anything else is "N/A". Pause state is ignored here.
