@@ -141,9 +141,7 @@ ElseIf _nabCup Then
 roundStr = "NAB Challenge " & _round
 End If
 
-        ' Year() reads the raw date field, so this needs a date already stored in dd/MM/yyyy
-        ' form, and both teams set. The MatchDate getter's fallback to today is not applied
-        ' here.
+        ' Year() reads MatchDate, so an unset date becomes today's. Both teams must be set.
         Return _league & " [" & Year() & "] " & roundStr & " - " & _homeTeam.Name & " vs. " & _awayTeam.Name
     End Function
 
@@ -599,10 +597,11 @@ If _nabCup Then Return True
     End Function
 
 Public Function Year() As Integer
-' Takes the third "/"-separated part of the raw field and converts it implicitly. A
-' field with fewer than two "/", including an empty one, throws
-' IndexOutOfRangeException; a non-numeric part throws InvalidCastException.
-Return Split(_matchDate, "/")(2)
+' Takes the third part of MatchDate, split at "/" or at the current culture's date
+' separator, which Format puts in the date the getter fills in, and converts it
+' implicitly. A date with fewer than two separators throws IndexOutOfRangeException;
+' a non-numeric part throws InvalidCastException.
+Return Split(MatchDate.Replace(Thread.CurrentThread.CurrentCulture.DateTimeFormat.DateSeparator, "/"), "/")(2)
 End Function
 
 '''<summary>

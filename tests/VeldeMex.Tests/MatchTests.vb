@@ -62,6 +62,20 @@ Public Class MatchTests
     End Sub
 
     <Fact>
+    Public Sub TitleOfAnUndatedMatchShowsThisYearInAnyCulture()
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Try
+            For Each name In {culture.Name, "de-DE"}
+                Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo(name)
+                Dim match As New Match With {.League = "AFL", .Round = "5", .HomeTeam = New MatchTeam With {.Name = "Hawks"}, .AwayTeam = New MatchTeam With {.Name = "Cats"}}
+                Assert.Equal("AFL [" & Now.Year & "] Round 5 - Hawks vs. Cats", match.Title)
+            Next
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub SortingOrdersMatchesByDate()
         Dim matches As New List(Of Match) From {NewMatch(matchDate:="14/03/2026"), NewMatch(matchDate:="01/02/2026"), NewMatch(matchDate:="20/12/2025")}
         matches.Sort()
