@@ -95,7 +95,7 @@ Module Functions
     ''' </summary>
     Public Function DefaultStatGridPercenterColumns() As List(Of StatColumn)
         Dim percenterColumns As New List(Of StatColumn)
-        percenterColumns.Add(New StatColumn(100, "TD", "Total", "Total 1%ers", Color.LemonChiffon, Color.Black))
+        percenterColumns.Add(New StatColumn(100, "T1%", "Total", "Total 1%ers", Color.LemonChiffon, Color.Black))
         percenterColumns.Add(New StatColumn(10, "T", "Statistic", "Tackle"))
         percenterColumns.Add(New StatColumn(12, "Sm", "Statistic", "Smother"))
         percenterColumns.Add(New StatColumn(13, "Sp", "Statistic", "Spoil"))

@@ -28,7 +28,7 @@ Public Class SettingsTests
         Assert.Equal({5, 5}, {kick.PreBuffer, kick.PostBuffer})
         Assert.Equal("TD K TK K% H TH TM T1% G B", String.Join(" ", settings.StatGridCompareColumns.Select(Function(c) c.ShortName)))
         Assert.Equal("TD K TK K% H TH TM CM UCM M50 T1% T Sm Sp Sh Cl I50 HO FF FA G B", String.Join(" ", settings.StatGridTeamColumns.Select(Function(c) c.ShortName)))
-        Assert.Equal("TD T Sm Sp Sh Cl I50 M50", String.Join(" ", settings.StatGridPercenterColumns.Select(Function(c) c.ShortName)))
+        Assert.Equal("T1% T Sm Sp Sh Cl I50 M50", String.Join(" ", settings.StatGridPercenterColumns.Select(Function(c) c.ShortName)))
         Dim team = settings.StatGridTeamColumns
         Dim goal = team.Single(Function(c) c.ID = 100 And c.ShortName = "G")
         Assert.Equal({Color.AntiqueWhite, Color.Black}, {goal.BackColour, goal.ForeColour})
