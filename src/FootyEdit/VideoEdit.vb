@@ -14,7 +14,7 @@ Public Module VideoEdit
         Dim ffmsaviPath = IO.Path.Combine(My.Application.Info.DirectoryPath, "ffms2.avsi")
         ' ffmpeg chooses its AviSynth input from the .avs extension, so the extension is appended
         ' to the temp name.
-        Dim AviSynthPath = IO.Path.GetTempFileName & ".avs" 'Create a non-extension file and force the extension to be .avs
+        Dim AviSynthPath = IO.Path.Combine(IO.Path.GetTempPath, IO.Path.GetRandomFileName & ".avs") 'A random temp name, with the extension forced to be .avs
         'Cleaner method of creating the AviSynth file
         Dim avisynthCoroutine = New IO.StreamWriter(AviSynthPath)
         ' The plugin must be loaded and its script imported before FFMpegSource2 can be used on
@@ -23,20 +23,25 @@ Public Module VideoEdit
         avisynthCoroutine.WriteLine("Import(""" & ffmsaviPath & """)")
         'Append all the videos (I think we should only add quarters that have something to add
         Dim videoImport As String = ""
-        ' Each kept quarter adds "source ++ ". The trailing four characters are cut afterwards. If
-        ' no quarter has moments and an existing file, the string stays empty and Remove(-4)
-        ' throws ArgumentOutOfRangeException.
+        ' Each kept quarter adds "source ++ ". The trailing four characters are cut afterwards.
         For Each q In quarterList
             If q.Moments.Count > 0 And IO.File.Exists(q.VideoLocation) Then 'We don't want to add the video if there's no moments to output or the file doesn't exist
                 videoImport &= "FFMpegSource2(""" & q.VideoLocation & """) ++ " 'Blank addition to final script 
             End If
         Next
+        ' With no quarter kept there is nothing to cut, so the script is dropped and the caller
+        ' is told why.
+        If videoImport = "" Then
+            avisynthCoroutine.Close()
+            File.Delete(AviSynthPath)
+            Return "No quarter has moments and an existing video file"
+        End If
         'Remove the last addition bit and add the function call
         videoImport = videoImport.Remove(videoImport.Length - 4)
         avisynthCoroutine.WriteLine("return " & videoImport)
         avisynthCoroutine.Close()
         'Create the Cmd File
-        Dim cmdPath = IO.Path.GetTempFileName & ".cmd"
+        Dim cmdPath = IO.Path.Combine(IO.Path.GetTempPath, IO.Path.GetRandomFileName & ".cmd")
         Dim cmdCoroutine = New IO.StreamWriter(cmdPath)
         ' In a .cmd file "%" starts variable expansion, so it is doubled to stay literal. Paths
         ' are quoted to allow spaces. -y overwrites OutputPath.
@@ -66,6 +71,8 @@ Public Module VideoEdit
             Next item
         Catch
         End Try
+        ' ffmpeg is the .cmd file's last command, so the file ends with ffmpeg's exit code.
+        If converter.ExitCode <> 0 Then Return "ffmpeg failed with exit code " & converter.ExitCode
         Return "Success"
     End Function
     '-- End Module

@@ -73,7 +73,7 @@ Public Class SettingsTests
             Dim quarters As New List(Of VideoQuarter) From {
                 New VideoQuarter With {.VideoLocation = existing},
                 New VideoQuarter With {.VideoLocation = existing & ".missing", .Moments = New List(Of VideoStat) From {New VideoStat(40)}}}
-            Assert.Throws(Of ArgumentOutOfRangeException)(Function() AVISYNTH_CutVideo(quarters, existing & ".avi"))
+            Assert.Equal("No quarter has moments and an existing video file", AVISYNTH_CutVideo(quarters, existing & ".avi"))
         Finally
             IO.File.Delete(existing)
         End Try
