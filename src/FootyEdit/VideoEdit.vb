@@ -8,7 +8,7 @@ Public Module VideoEdit
     ''' must sit in the application folder.
     ''' </summary>
     Public Function AVISYNTH_CutVideo(quarterList As List(Of VideoQuarter), OutputPath As String, Optional ByVal fps As Integer = 23) As String
-        'Get the wig ass program pathways
+        'Get the program pathways
         Dim ffmpegPath = IO.Path.Combine(My.Application.Info.DirectoryPath, "ffmpeg.exe")
         Dim ffmsPath = IO.Path.Combine(My.Application.Info.DirectoryPath, "ffms2.dll")
         Dim ffmsaviPath = IO.Path.Combine(My.Application.Info.DirectoryPath, "ffms2.avsi")
@@ -16,11 +16,11 @@ Public Module VideoEdit
         ' to the temp name.
         Dim AviSynthPath = IO.Path.Combine(IO.Path.GetTempPath, IO.Path.GetRandomFileName & ".avs") 'A random temp name, with the extension forced to be .avs
         'Cleaner method of creating the AviSynth file
-        Dim avisynthCoroutine = New IO.StreamWriter(AviSynthPath)
+        Dim avisynthWriter = New IO.StreamWriter(AviSynthPath)
         ' The plugin must be loaded and its script imported before FFMpegSource2 can be used on
         ' the return line.
-        avisynthCoroutine.WriteLine("LoadPlugin(""" & ffmsPath & """)")
-        avisynthCoroutine.WriteLine("Import(""" & ffmsaviPath & """)")
+        avisynthWriter.WriteLine("LoadPlugin(""" & ffmsPath & """)")
+        avisynthWriter.WriteLine("Import(""" & ffmsaviPath & """)")
         'Append all the videos (I think we should only add quarters that have something to add
         Dim videoImport As String = ""
         ' Each kept quarter adds "source ++ ". The trailing four characters are cut afterwards.
@@ -32,21 +32,21 @@ Public Module VideoEdit
         ' With no quarter kept there is nothing to cut, so the script is dropped and the caller
         ' is told why.
         If videoImport = "" Then
-            avisynthCoroutine.Close()
+            avisynthWriter.Close()
             File.Delete(AviSynthPath)
             Return "No quarter has moments and an existing video file"
         End If
         'Remove the last addition bit and add the function call
         videoImport = videoImport.Remove(videoImport.Length - 4)
-        avisynthCoroutine.WriteLine("return " & videoImport)
-        avisynthCoroutine.Close()
+        avisynthWriter.WriteLine("return " & videoImport)
+        avisynthWriter.Close()
         'Create the Cmd File
         Dim cmdPath = IO.Path.Combine(IO.Path.GetTempPath, IO.Path.GetRandomFileName & ".cmd")
-        Dim cmdCoroutine = New IO.StreamWriter(cmdPath)
+        Dim cmdWriter = New IO.StreamWriter(cmdPath)
         ' In a .cmd file "%" starts variable expansion, so it is doubled to stay literal. Paths
         ' are quoted to allow spaces. -y overwrites OutputPath.
-        cmdCoroutine.WriteLine("""" & ffmpegPath.Replace("%", "%%") & """ -i """ & AviSynthPath.Replace("%", "%%") & """ -vcodec libxvid -qscale 3 -y """ & OutputPath.Replace("%", "%%") & """")
-        cmdCoroutine.Close()
+        cmdWriter.WriteLine("""" & ffmpegPath.Replace("%", "%%") & """ -i """ & AviSynthPath.Replace("%", "%%") & """ -vcodec libxvid -qscale 3 -y """ & OutputPath.Replace("%", "%%") & """")
+        cmdWriter.Close()
         'WE HAVE A CMD FILE - NOW RUN IT
         Dim appStart As New ProcessStartInfo
         appStart.FileName = cmdPath
